@@ -30,7 +30,7 @@ Public Class Front
     ' Properties
     Protected Overrides ReadOnly Property AppRelativeTemplateSourceDirectory() As String
         Get
-            Return "/MIMA_ASP/App_Themes/Front/"
+            Return "~/App_Themes/Front/"
         End Get
     End Property
 
