@@ -37,7 +37,7 @@ Public Class Front
 
     Protected Overrides ReadOnly Property ControlSkins() As System.Collections.IDictionary
         Get
-            Return CType(Me.__controlSkins,System.Collections.IDictionary)
+            Return Me.__controlSkins
         End Get
     End Property
 
